@@ -1,0 +1,4 @@
+Public Class GoogleAdWord
+    Inherits AdWord
+
+End Class
