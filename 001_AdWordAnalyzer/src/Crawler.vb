@@ -38,6 +38,7 @@ Public MustInherit Class Crawler
 
 #Region "Properties"
 
+    Public Property Keywords As New List(Of String)
     Public Property IsRunning() As Boolean
         Get
             Return m_isRunning

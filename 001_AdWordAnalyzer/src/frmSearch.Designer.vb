@@ -189,8 +189,8 @@ Partial Class frmSearch
         '
         'bsResults
         '
-        Me.bsResults.DataMember = "tblResults"
         Me.bsResults.DataSource = Me.dsResults
+        Me.bsResults.DataMember = "tblResults"
         '
         'dsResults
         '

@@ -85,11 +85,11 @@ Public Class GoogleSearchPage
                 Dim iorder As Integer
                 iorder = 1
                 If UBound(sSections) > 0 Then
-                    adSponsored = New PageAd
                     For itemp = 0 To UBound(sSections)
                         ' Only "<li>" pieces that begin with "<h3>" are treated as ads. StartsWith
                         ' is case-sensitive.
                         If sSections(itemp).StartsWith("<h3>") Then
+                            adSponsored = New PageAd
                             '=== Find the Destination URL ===
                             sPiece = Trim(StringFromTo(sSections(itemp), "adurl=", " ", False, False))
                             If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), ";q=", Chr(34), False, False))
@@ -228,7 +228,7 @@ Public Class GoogleSearchPage
                             adGoogle.URLLine = sPiece
                         End If
 
-                        i2 = InStr(i2 + 1, sSections(itemp), "<br>")
+                        i2 = InStr(CInt(i2 + 1), sSections(itemp), "<br>")
                         If i2 > 1 Then
                             ' Moves past "<br>" so Right keeps only the text after it. Example:
                             ' "ab<br>cd" has i2 3, becomes 6, and 8 - 6 = 2 gives "cd".
