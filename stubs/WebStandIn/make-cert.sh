@@ -4,7 +4,7 @@ set -e
 dir="$(cd "$(dirname "$0")" && pwd)/cert"
 if [ ! -f "$dir/standin.pfx" ]; then
     mkdir -p "$dir"
-    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=WebStandIn" \
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=WebStandIn $(hostname) $(date +%s%N)" \
         -addext "subjectAltName=DNS:freekeywords.wordtracker.com,DNS:adwords.google.com" \
         -keyout "$dir/standin.key" -out "$dir/standin.pem" 2>/dev/null
     openssl pkcs12 -export -in "$dir/standin.pem" -inkey "$dir/standin.key" -out "$dir/standin.pfx" \
