@@ -6,12 +6,11 @@ Imports SEOParse
 ''' file, Stop Search, the CPC crawl, and the library's Wordtracker suggestions.
 ''' </summary>
 Public Class CrawlTests
-    Private m_dir As String = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString)
+    Private m_dir As String = NewTempFolder()
     Private m_caption As String
 
     Public Sub New()
         StandIn.Start()
-        IO.Directory.CreateDirectory(m_dir)
         With AdWord_Analyzer.My.MySettings.Default
             .MaxSearchPages = 1 : .UseQuotes = False : .GoogleAdCount = True : .MSNAdCount = True
             .PlaySound = False : .USOnly = False : .GoogleDatacenter = "www.google.com"
@@ -112,9 +111,7 @@ Public Class CrawlTests
 
     <Fact>
     Public Sub CpcCrawlFillsRowsAndRefusedSignInRaisesCrawlError()
-        Dim awa As String = IO.Path.Combine(m_dir, "report.awa")
-        IO.File.WriteAllLines(awa, {"Keyword,Searches,Results,R/S,KEI,Google Ads,MSN Ads,#1 CPC,Est. Clicks",
-                                    "coffee beans,0,4,-1,0,2,2,0,0", "garden tools,0,1,-1,0,2,2,0,0"})
+        Dim awa As String = WriteReport(m_dir, "coffee beans,0,4,-1,0,2,2,0,0", "garden tools,0,1,-1,0,2,2,0,0")
         Dim frm As New frmSearch
         ' Loaded before it is shown, as frmMain's Open does.
         frm.LoadAWAFile(awa)

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Drives forms as a user does: answers the modal dialogs a handler opens, and lets the message
-''' loop run while a crawl's timer ticks.
+''' loop run while a crawl's timer ticks; also gives a test its own folder and report files.
 ''' </summary>
 Public Module FormDriver
 
@@ -49,6 +49,22 @@ Public Module FormDriver
             Threading.Thread.Sleep(10)
         End While
         Return done()
+    End Function
+
+    ''' <summary>
+    ''' A new empty folder under the temp path, for one test's files.
+    ''' </summary>
+    Public Function NewTempFolder() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())).FullName
+    End Function
+
+    ''' <summary>
+    ''' Writes a saved report (.awa) in folder: the header LoadAWAFile reads, then the given rows.
+    ''' </summary>
+    Public Function WriteReport(ByVal folder As String, ByVal ParamArray rows() As String) As String
+        Dim file As String = IO.Path.Combine(folder, "report.awa")
+        IO.File.WriteAllLines(file, {"Keyword,Searches,Results,R/S,KEI,Google Ads,MSN Ads,#1 CPC,Est. Clicks"}.Concat(rows))
+        Return file
     End Function
 
 End Module

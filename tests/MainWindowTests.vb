@@ -7,18 +7,9 @@ Imports AdWord_Analyzer
 ''' </summary>
 Public Class MainWindowTests
 
-    ''' <summary>A fresh temp folder for one test.</summary>
-    Private Shared Function TempDir() As String
-        Dim d As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())
-        Directory.CreateDirectory(d)
-        Return d
-    End Function
-
     ''' <summary>Loads a one-row .awa report into a search window and selects the row.</summary>
     Private Shared Sub LoadRow(ByVal frm As frmSearch, ByVal keyword As String)
-        Dim f As String = Path.Combine(TempDir(), "r.awa")
-        File.WriteAllText(f, "Keyword,Searches,Results,R/S,KEI,Google Ads,MSN Ads,#1 CPC,Est. Clicks" & vbLf & keyword & ",100,1000,0.1,10,3,2,0,0" & vbLf)
-        frm.LoadAWAFile(f)
+        frm.LoadAWAFile(WriteReport(NewTempFolder(), keyword & ",100,1000,0.1,10,3,2,0,0"))
         Application.DoEvents()
         frm.dgvResults.Rows(0).Selected = True
     End Sub
@@ -57,7 +48,7 @@ Public Class MainWindowTests
         Dim row As DataGridViewRow = frm.dgvAds.Rows(1)
         Assert.Equal({"2", "Red Shoes" & Environment.NewLine & "Soft" & Environment.NewLine & "Warm", "red.example"}, {CStr(row.Cells(0).Value), row.Cells(2).Value, row.Cells(3).Value})
         ' Save opens Mono's managed SaveFileDialog: type the name and press its Save button.
-        Dim target As String = Path.Combine(TempDir(), "ads.txt")
+        Dim target As String = Path.Combine(NewTempFolder(), "ads.txt")
         WithDialogs(Sub() frm.btnSave.PerformClick(), Sub(f)
                                                           f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = target
                                                           f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()

@@ -9,7 +9,7 @@ Imports AdWord_Analyzer
 Public Class SearchWindowTests
     Private Shared ReadOnly S As AdWord_Analyzer.My.MySettings = AdWord_Analyzer.My.MySettings.Default
     Private Shared ReadOnly Lines() As String = {"red shoes,100,5000,50,2,7,1,0,0", "blue hat,0,200,-1,-1,12,4,0,0", """green car"",50,1000,20,2,3,0,0,0"}
-    Private ReadOnly m_dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString)).FullName
+    Private ReadOnly m_dir As String = NewTempFolder()
 
     ''' <summary>
     ''' Opens a report in a new search window, as File > Open does: loaded first, then shown.
@@ -23,9 +23,7 @@ Public Class SearchWindowTests
     End Function
 
     Private Function Loaded() As frmSearch
-        Dim f As String = Path.Combine(m_dir, "in.awa")
-        File.WriteAllLines(f, {"Keyword,Searches,Results,R/S,KEI,Google Ads,MSN Ads,#1 CPC,Est. Clicks"}.Concat(Lines))
-        Return Loaded(f)
+        Return Loaded(WriteReport(m_dir, Lines))
     End Function
 
     ''' <summary>

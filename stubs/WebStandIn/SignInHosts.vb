@@ -76,7 +76,7 @@ Module SignInHosts
     End Function
 
     ''' <summary>
-    ''' The ad service as /work/notes/ADSERVICE.md fixes it: POST /select/Login (Email, Passwd) and
+    ''' The ad service as CPCCrawler's header describes it: POST /select/Login (Email, Passwd) and
     ''' GET /select/TrafficEstimator?keyword=, answering cpc (highest bid on the keyword's words +
     ''' 0.01, else 0.05) and clicks a day (searches of the phrases holding all its words / 30 * 0.05).
     ''' </summary>
