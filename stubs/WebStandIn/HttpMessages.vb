@@ -83,7 +83,8 @@ Public Class Request
 End Class
 
 ''' <summary>
-''' One answer: status, HTML body and an optional Set-Cookie value. The connection closes after it.
+''' One answer: status, HTML body and an optional Set-Cookie value. The connection closes after it;
+''' Mono reads Proxy-Connection rather than Connection when it goes through a proxy.
 ''' </summary>
 Public Class Reply
     Public Property Status As String
@@ -99,7 +100,7 @@ Public Class Reply
     Public Sub WriteTo(ByVal s As Stream)
         Dim data() As Byte = Encoding.UTF8.GetBytes(Body)
         Dim head As String = "HTTP/1.1 " & Status & vbCrLf & "Content-Type: text/html; charset=utf-8" & vbCrLf &
-            "Content-Length: " & data.Length & vbCrLf & "Connection: close" & vbCrLf &
+            "Content-Length: " & data.Length & vbCrLf & "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf &
             If(Cookie Is Nothing, "", "Set-Cookie: " & Cookie & "; path=/" & vbCrLf) & vbCrLf
         Request.Write(s, head)
         s.Write(data, 0, data.Length)
