@@ -142,8 +142,8 @@ Public MustInherit Class Crawler
     Protected Sub StartWordTrackerThread()
         m_wtWorkerThread = New System.Threading.Thread(AddressOf AsyncWTCrawl)
         m_wtWorkerThread.SetApartmentState(Threading.ApartmentState.STA)
-        m_wtWorkerThread.Start()
         m_threadState.WordTrackerFinished = False
+        m_wtWorkerThread.Start()
     End Sub
 
     Protected Sub StopWordTrackerThread()
@@ -152,8 +152,8 @@ Public MustInherit Class Crawler
 
     Protected Sub StartSearchEngineThread()
         m_seWorkerThread = New System.Threading.Thread(AddressOf AsyncSECrawl)
-        m_seWorkerThread.Start()
         m_threadState.SearchEngineFinished = False
+        m_seWorkerThread.Start()
     End Sub
 
     Protected Sub StopSearchEngineThread()
@@ -374,7 +374,9 @@ Public MustInherit Class Crawler
             result.Processed = True
         Next
         ' Rows accumulate here until the next ReportProgress, which clears the list.
-        m_crawlerState.DataItems.Add(lvi)
+        SyncLock m_crawlerState.DataItems
+            m_crawlerState.DataItems.Add(lvi)
+        End SyncLock
     End Sub
 
     Private Sub AsyncSECrawl()
@@ -479,10 +481,13 @@ Public MustInherit Class Crawler
     Protected Sub ReportProgress(ByVal sender As Object)
         'This should only be called by derived classes 
         'to notify the user of the crawlers progress.
-        RaiseEvent CrawlerProgress(sender, m_crawlerState)
-        ' The same list is cleared right after the event returns, so handlers must copy any items
-        ' they want to keep.
-        m_crawlerState.DataItems.Clear()
+        ' Locked against the worker thread, so a row it queues meanwhile is not cleared unseen.
+        SyncLock m_crawlerState.DataItems
+            RaiseEvent CrawlerProgress(sender, m_crawlerState)
+            ' The same list is cleared right after the event returns, so handlers must copy any items
+            ' they want to keep.
+            m_crawlerState.DataItems.Clear()
+        End SyncLock
     End Sub
 
     Protected Sub RaiseFinished(ByVal sender As Object, Optional ByVal isStop As Boolean = False)
