@@ -120,6 +120,23 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SavedSettingsKeepUntouchedDefaults()
+        ' The saved file is found and removed, so a new settings instance holds only defaults.
+        AdWord_Analyzer.My.Settings.MSNAdCount = True
+        AdWord_Analyzer.My.Settings.Save()
+        Dim config As String = New DirectoryInfo(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)) _
+            .GetFiles("user.config", SearchOption.AllDirectories).OrderBy(Function(f) f.LastWriteTimeUtc).Last().FullName
+        File.Delete(config)
+        Dim first As New AdWord_Analyzer.My.MySettings
+        first.MSNAdCount = False
+        first.Save()
+        Dim fresh As New AdWord_Analyzer.My.MySettings
+        Dim kept As String = String.Join("|", fresh.MSNAdCount, fresh.GoogleDatacenter, fresh.UserAgent, fresh.SearchTimeout)
+        File.Delete(config)
+        Assert.Equal("False|www.google.com|Mozilla/4.0 (compatible; MSIE 8.0; Windows NT 5.1)|60", kept)
+    End Sub
+
+    <Fact>
     Public Sub DatacenterMenuAndAdCountTogglesSetSettings()
         Dim s As AdWord_Analyzer.My.MySettings = AdWord_Analyzer.My.MySettings.Default
         s.GoogleDatacenter = "www.google.com" : s.USOnly = True : s.MyCountry = True : s.SpecificCountry = False
