@@ -119,6 +119,16 @@ Public Class SearchWindowTests
     End Sub
 
     <Fact>
+    Public Sub TotalsFollowLoadedReportAndFilters()
+        Dim frm As frmSearch = Loaded(WriteReport(m_dir, "coffee beans,24000,4,0,144000000,2,2,1.21,62", "garden tools,9900,1,0,98010000,2,2,0.71,19", "herbs,0,1,-1,0,0,0,0.05,0.1"))
+        Dim totals = Function() String.Join("|", frm.sslblTotalKeywords.Text, frm.sslblTotalSearches.Text, frm.sslblTotalResults.Text)
+        Assert.Equal("Total Keywords: 3|Total Searches: 33,900|Total Results: 6", totals())
+        frm.Under100AClickToolStripMenuItem.PerformClick()
+        Assert.Equal("Total Keywords: 2|Total Searches: 9,900|Total Results: 2", totals())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub FieldsMenuHidesAndShowsColumn()
         Dim frm As frmSearch = Loaded()
         frm.mnuiKEI.PerformClick()

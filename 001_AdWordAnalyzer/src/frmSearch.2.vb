@@ -125,9 +125,6 @@ Partial Public Class frmSearch
                 tmpRow("clmClicks") = e.DataItems(i).Clicks
                 dsResults.Tables("tblResults").Rows.Add(tmpRow)
             Next
-            ' Mono's grid raises no RowsAdded for rows that arrive through its binding, so the
-            ' totals and the save and edit items are brought up to date here as well.
-            UpdateScrollBar()
         Else
             ' CPC progress only fills in rows that already exist; it never adds rows.
             For Each cpcData As CPCResult In e.DataItems

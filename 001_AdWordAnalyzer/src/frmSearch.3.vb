@@ -425,6 +425,14 @@ NoSaveKW:
         UpdateScrollBar()
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid raises no RowsAdded for bound rows, so the totals are also brought up to date
+    ''' once the grid holds them: after a binding (a loaded report, a crawl) or a filter or sort.
+    ''' </summary>
+    Private Sub dgvResults_DataBindingComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvResults.DataBindingComplete, bsResults.ListChanged
+        UpdateScrollBar()
+    End Sub
+
     Private Sub tsbtnUseQuotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnUseQuotes.Click
         My.Settings.UseQuotes = tsbtnUseQuotes.Checked
     End Sub

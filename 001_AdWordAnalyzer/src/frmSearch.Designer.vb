@@ -1059,7 +1059,7 @@ Partial Class frmSearch
                     Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Right) _
                     Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Bottom), System.Windows.Forms.ToolStripStatusLabelBorderSides)
         Me.sslblTotalKeywords.Name = "sslblTotalKeywords"
-        Me.sslblTotalKeywords.Size = New System.Drawing.Size(125, 19)
+        Me.sslblTotalKeywords.Size = New System.Drawing.Size(150, 19)
         Me.sslblTotalKeywords.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'sslblTotalSearches
