@@ -64,6 +64,10 @@ Public Class CrawlTests
         Assert.Equal("coffee beans 0 4 -1 0 2 2;garden tools 0 1 -1 0 2 2;zebra 0 0 -1 -1 0 0",
                      Rows(frm, "clmKeyword", "clmSearches", "clmResults", "clmRS", "clmKEI", "clmGoogleAds", "clmMSNAds"))
         frm.Dispose()
+        ' A keyword file with no lines: the worker ends at once and the crawl completes.
+        frm = StartFileCrawl()
+        AwaitCompleted(frm)
+        frm.Dispose()
     End Sub
 
     <Fact>
@@ -134,6 +138,21 @@ Public Class CrawlTests
         Assert.Equal("CPC/Click data fetch complete", frm.sslblCurrentWork.Text)
         Assert.Equal("coffee beans 1.21 62;garden tools 0.71 19", Rows(frm, "clmKeyword", "clmCPC", "clmClicks"))
         frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub SandboxCrawlEndsOnlyAfterTheLookup()
+        AdWord_Analyzer.My.MySettings.Default.GoogleAdCount = False
+        AdWord_Analyzer.My.MySettings.Default.MSNAdCount = False
+        Dim crawler As New GoogleSandboxCrawler("herbs", "demo@example.com", "demo")
+        Dim finished As Boolean = False
+        AddHandler crawler.Finished, Sub(sender, isStop) finished = True
+        ' The sandbox's own events, as its browser (no engine here) raises them: a keyword, then the end.
+        Dim raise = Sub(name As String, arg As Object) GetType(GoogleSandboxCrawler).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(crawler, {arg})
+        raise("m_googleSandbox_OnKeywordsFounds", New KeywordSuggestion With {.Keyword = "herbs"})
+        Assert.False(Pump(Function() finished, 2))
+        raise("Sandbox_OnLookupSuccessful", New List(Of KeywordSuggestion))
+        Assert.True(Pump(Function() finished, 5))
     End Sub
 
     <Fact>

@@ -56,6 +56,21 @@ Public Class MainWindowTests
         frm.Close()
         Assert.Equal({"Competing Ads Summary: shoes", "", "Google Ad Postion: 1", "Blue Shoes", "Cheap", "Fast", "URL: shoes.example", "",
                       "Google Ad Postion: 2", "Red Shoes", "Soft", "Warm", "URL: red.example", ""}, File.ReadAllLines(target))
+
+        ' Printing 24 ads where a page holds 12 (960 / 80) takes two pages.
+        For i As Integer = 3 To 24
+            frm.Ads.Add(New SEOParse.GoogleAdWord With {.Title = "Ad", .URLLine = "ad.example", .Position = i})
+        Next
+        Dim pages As Integer = 0
+        Using g As Graphics = Graphics.FromImage(New Bitmap(850, 1100))
+            Dim page As Printing.PrintPageEventArgs
+            Do
+                page = New Printing.PrintPageEventArgs(g, New Rectangle(50, 50, 750, 960), New Rectangle(0, 0, 850, 1100), Nothing)
+                GetType(frmAds).GetMethod("printDoc_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm, page})
+                pages += 1
+            Loop While page.HasMorePages And pages < 5
+        End Using
+        Assert.Equal(2, pages)
     End Sub
 
     <Fact>
@@ -117,6 +132,18 @@ Public Class MainWindowTests
         Assert.Equal("www.google.com|False|True|False|60|5|UA2|True|False|False|False|False|False|",
                      String.Join("|", s.GoogleDatacenter, s.USOnly, s.MyCountry, s.SpecificCountry, s.SearchTimeout, s.MaxSearchPages, s.UserAgent,
                                  s.KWSavingNoQuotes, s.KWSavingQuotes, s.KWSavingBrackets, s.AutoScroll, s.UseQuotes, s.PlaySound, s.SoundFile))
+
+        ' An empty timeout and a page limit that is no number keep their saved values; the rest is saved.
+        main = New frmMain
+        main.Show()
+        WithDialogs(Sub() main.SettingsToolStripMenuItem.PerformClick(),
+                    Sub(f)
+                        Dim d As frmSettings = CType(f, frmSettings)
+                        d.txtTimeout.Text = "" : d.txtPageLimit.Text = "five" : d.txtUserAgent.Text = "UA3"
+                        d.btnOK.PerformClick()
+                    End Sub)
+        main.Close()
+        Assert.Equal("60|5|UA3", String.Join("|", s.SearchTimeout, s.MaxSearchPages, s.UserAgent))
     End Sub
 
     <Fact>

@@ -92,6 +92,12 @@ Public Class SearchWindowTests
             save()
             Assert.Equal({"blue hat", "red shoes", """red shoes""", "[red shoes]", """green car""", """""green car""""", "[""green car""]"}, File.ReadAllLines(master))
         Next
+        ' With only quotes on, a second save finds the quoted lines and adds none.
+        File.Delete(master)
+        S.KWSavingNoQuotes = False : S.KWSavingBrackets = False
+        save()
+        save()
+        Assert.Equal({"""red shoes""", """blue hat""", """""green car"""""}, File.ReadAllLines(master))
 
         Dim asFile As String = Path.Combine(m_dir, "as.txt")
         File.WriteAllText(asFile, "old" & vbLf)

@@ -197,11 +197,11 @@ Public MustInherit Class Crawler
         Do While (i <= My.Settings.MaxSearchPages)
             'ensure that the keyword is in the correct format
             If i = 1 Then
-                keyword = "http://" + m_baseGoogleURL + "/search?hl=en&safe=off&meta=&q=" + Replace(cKws.Keyword, " ", "+")
+                keyword = "http://" + m_baseGoogleURL + "/search?hl=en&safe=off&meta=&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+")
             Else
                 ' Result pages are ten apart. For example, page 3 requests start=20, while page 1
                 ' uses the form with safe=off.
-                keyword = "http://" + m_baseGoogleURL + "/search?hl=en&meta=&q=" + Replace(cKws.Keyword, " ", "+") + "&start=" + CStr((i - 1) * 10)
+                keyword = "http://" + m_baseGoogleURL + "/search?hl=en&meta=&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+") + "&start=" + CStr((i - 1) * 10)
             End If
 
             ' For a host containing "www-sj", the request goes to www and ends with
@@ -254,7 +254,9 @@ Public MustInherit Class Crawler
             i += 1
         Loop
 
-        m_results.Add(page)
+        SyncLock m_results
+            m_results.Add(page)
+        End SyncLock
 
     End Sub
 
@@ -290,7 +292,7 @@ Public MustInherit Class Crawler
         'loop through i pages
         Do While (i <= My.Settings.MaxSearchPages)
             'format the bing search
-            msnKeyword = "http://www.bing.com/search?&form=QBLH&q=" + Replace(cKws.Keyword, " ", "+") + "&first=" + CStr((i - 1) * 10 + 1)
+            msnKeyword = "http://www.bing.com/search?&form=QBLH&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+") + "&first=" + CStr((i - 1) * 10 + 1)
             timeoutCounter = 0
             etimeout = 0
             While timeoutCounter < 3 And etimeout < 3
@@ -324,7 +326,9 @@ Public MustInherit Class Crawler
 
             i += 1
         Loop
-        m_results.Add(page)
+        SyncLock m_results
+            m_results.Add(page)
+        End SyncLock
     End Sub
 
     Private Sub CreateListView(ByVal keyword As KeywordSuggestion)
@@ -563,6 +567,7 @@ Public Class FileCrawler
             ksg.Keyword = line
             Me.SuggestedKeywords.Add(ksg)
         End While
+        srcode.Close()
     End Sub
 
     Public Overrides Sub StartCrawl()
@@ -581,6 +586,8 @@ Public Class FileCrawler
 
     Protected Overrides Sub ThreadWatcher_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         IsRunning = True
+        ' Read before reporting, so rows queued before the finish are in this report.
+        Dim finished As Boolean = ThreadState.SearchEngineFinished
         'Report Progress based on the AsyncCrawler
         If Me.SuggestedKeywords.Count > 0 Then
             'Report Progress
@@ -590,7 +597,7 @@ Public Class FileCrawler
         End If
 
         'Check to see if the thread has finished
-        If ThreadState.SearchEngineFinished Then
+        If finished Then
             StopSearchEngineThread()
             ThreadWatcher.Stop()
             RaiseFinished(Me, False)
@@ -603,6 +610,7 @@ Public Class GoogleSandboxCrawler
     Inherits Crawler
 
     Private WithEvents m_googleSandbox As bpcGoogleSandbox
+    Private m_lookupDone As Boolean
 
     Public Sub New(ByVal keyword As String, ByVal username As String, ByVal password As String)
         m_googleSandbox = New bpcGoogleSandbox(keyword, username, password)
@@ -628,7 +636,8 @@ Public Class GoogleSandboxCrawler
 
     Private Sub Sandbox_OnLookupSuccessful(ByVal results As System.Collections.Generic.List(Of SEOParse.KeywordSuggestion)) Handles m_googleSandbox.OnLookupSuccessful
         ' A successful lookup only closes the sandbox. Keywords already found are still searched
-        ' and finished by the timer tick.
+        ' and finished by the timer tick, which waits for this.
+        m_lookupDone = True
         m_googleSandbox.StopLookup()
         m_googleSandbox.Close()
     End Sub
@@ -662,8 +671,9 @@ Public Class GoogleSandboxCrawler
 
         IsRunning = True
 
-        ' The crawl ends only when the thread is done and every keyword has been processed.
-        If ThreadState.SearchEngineFinished And Me.SearchEngineProgress = Me.SuggestedKeywords.Count Then
+        ' The crawl ends only when the lookup and the thread are done and every keyword has been
+        ' processed.
+        If m_lookupDone And ThreadState.SearchEngineFinished And Me.SearchEngineProgress = Me.SuggestedKeywords.Count Then
             ThreadWatcher.Stop()
             IsRunning = False
             RaiseFinished(Me, False)

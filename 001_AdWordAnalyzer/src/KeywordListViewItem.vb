@@ -8,7 +8,7 @@ Public Class KeywordListViewItem
     Public Property Searches As Long
     Public Property Results As Long
     Public Property RS As Integer
-    Public Property KEI As Long
+    Public Property KEI As Decimal
     Public Property GoogleAds As Integer
     Public Property MSNAds As Integer
     Public Property CPC As Double

@@ -134,7 +134,7 @@ Public Class frmAds
         'Print each ad word
         For Each n As AdWord In notPrinted
             'Loop to the end of the page
-            If count < countPerPage Then
+            If count <= countPerPage Then
                 'Draw a gray box every other line for readability
                 If Not count Mod 2 = 0 Then
                     ' The band starts 30 below the header row and is 80 tall, the same as the
@@ -165,6 +165,8 @@ Public Class frmAds
                 Exit For
             End If
         Next
+        font.Dispose()
+        sf.Dispose()
     End Sub
     Private Function FindNotPrinted(ByVal ad As AdWord) As Boolean
         If Not ad.Printed Then

@@ -8,7 +8,7 @@ Partial Public Class frmSearch
 
 #Region "Open File"
     Public Sub LoadAWAFile(ByVal fPath As String)
-        Dim dReader As New IO.StreamReader(fPath)
+        Using dReader As New IO.StreamReader(fPath)
 
         ' Fields are found by header name, so columns may come in any order, but a missing header
         ' gives index -1 and the lookup throws.
@@ -41,7 +41,7 @@ Partial Public Class frmSearch
             dsResults.Tables("tblResults").Rows.Add(tmpRow)
 
         End While
-        dReader.Close()
+        End Using
         ' From now on ad clicks open browser searches, because this data has no crawler pages
         ' behind it.
         m_fileLoaded = True
@@ -100,6 +100,7 @@ Partial Public Class frmSearch
             dgvResults.Columns("clmCPC").Visible = True
             dgvResults.Columns("clmClicks").Visible = True
             sslblCurrentWork.Text = "CPC/Click data fetch complete"
+            m_isError = False
         End If
     End Sub
 
@@ -177,7 +178,7 @@ Partial Public Class frmSearch
             ' A loaded file has no crawler results to show ads from, so the keyword is opened as a
             ' search in the browser instead.
             If m_fileLoaded Then
-                Process.Start("http://www.google.com/search?q=" & kw)
+                Process.Start("http://www.google.com/search?q=" & Uri.EscapeDataString(kw))
             Else
                 frmAds.GoogleAds = True
                 frmAds.Keyword = kw
@@ -195,7 +196,7 @@ Partial Public Class frmSearch
             End If
         ElseIf dgvResults.Columns(e.ColumnIndex).HeaderText = "MSN Ads" Then 'user clicked MSN result
             If m_fileLoaded Then
-                Process.Start("http://www.bing.com/search?q=" & kw)
+                Process.Start("http://www.bing.com/search?q=" & Uri.EscapeDataString(kw))
             Else
                 frmAds.GoogleAds = False
                 frmAds.Keyword = kw
@@ -261,6 +262,8 @@ Partial Public Class frmSearch
         ' m_crawler is a WithEvents field, so assigning a new crawler moved the event handlers to
         ' it before the crawl starts.
         m_crawler.StartCrawl()
+        ' The rows now come from this crawl, so ad clicks show its ads again.
+        m_fileLoaded = False
         Me.Text = tstxtKeyword.Text
         tsbtnStartSearch.Enabled = False
         tsbtnStopSearch.Enabled = True

@@ -48,9 +48,9 @@ Partial Public Class frmSearch
 
                         ' The comparison reads the .tmp copy, which holds the file as it stood
                         ' before this call, so lines written during this save are not part of it.
-                        ' Whole lines are compared with the bare keyword, not with its quoted or
+                        ' Whole lines are compared with the bare keyword and with its quoted and
                         ' bracketed forms.
-                        If line = keyword Then
+                        If line = keyword Or line = """" & keyword & """" Or line = "[" & keyword & "]" Then
                             sr.Close()
                             GoTo NoSaveKW
                         End If
@@ -457,11 +457,11 @@ NoSaveKW:
 
     Private Sub OpenAsGoogleSearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxOpenInGoogle.Click, OpenAsGoogleSearchToolStripMenuItem.Click
         ' Uses the first selected row. A right-click leaves exactly one row selected.
-        Process.Start("http://www.google.com/search?q=" + dgvResults.SelectedRows(0).Cells("clmKeyword").Value)
+        Process.Start("http://www.google.com/search?q=" + Uri.EscapeDataString(dgvResults.SelectedRows(0).Cells("clmKeyword").Value))
     End Sub
 
     Private Sub OpenAsMSNSearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxOpenInMSN.Click, OpenAsMSNSearchToolStripMenuItem.Click
-        Process.Start("http://www.bing.com/search?q=" + dgvResults.SelectedRows(0).Cells("clmKeyword").Value)
+        Process.Start("http://www.bing.com/search?q=" + Uri.EscapeDataString(dgvResults.SelectedRows(0).Cells("clmKeyword").Value))
     End Sub
 
     Private Sub ShowCompetingAdsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxShowCompetingAds.Click, ShowCompetingAdsToolStripMenuItem.Click
@@ -480,8 +480,8 @@ NoSaveKW:
             Next
             frm.ShowDialog()
         Else
-            Process.Start("http://www.google.com/search?q=" + dgvResults.SelectedRows(0).Cells("clmKeyword").Value)
-            Process.Start("http://www.bing.com/search?q=" + dgvResults.SelectedRows(0).Cells("clmKeyword").Value)
+            Process.Start("http://www.google.com/search?q=" + Uri.EscapeDataString(dgvResults.SelectedRows(0).Cells("clmKeyword").Value))
+            Process.Start("http://www.bing.com/search?q=" + Uri.EscapeDataString(dgvResults.SelectedRows(0).Cells("clmKeyword").Value))
         End If
     End Sub
 

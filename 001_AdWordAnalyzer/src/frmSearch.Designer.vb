@@ -230,7 +230,7 @@ Partial Class frmSearch
         '
         Me.DataColumn5.Caption = "KEI"
         Me.DataColumn5.ColumnName = "clmKEI"
-        Me.DataColumn5.DataType = GetType(Long)
+        Me.DataColumn5.DataType = GetType(Decimal)
         '
         'DataColumn6
         '

@@ -62,10 +62,10 @@ Public Class frmSettings
         My.Settings.GoogleDatacenter = cboGoogleHost.Text
 
         'Save the timeout option
-        My.Settings.SearchTimeout = CInt(txtTimeout.Text)
+        If IsNumeric(txtTimeout.Text) Then My.Settings.SearchTimeout = CInt(txtTimeout.Text)
 
         'Save the page limit
-        My.Settings.MaxSearchPages = CInt(txtPageLimit.Text)
+        If IsNumeric(txtPageLimit.Text) Then My.Settings.MaxSearchPages = CInt(txtPageLimit.Text)
 
         'Save the user agent
         My.Settings.UserAgent = txtUserAgent.Text
