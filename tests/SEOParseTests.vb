@@ -47,6 +47,14 @@ Public Class SEOParseTests
     End Sub
 
     <Fact>
+    Public Sub GoogleWeatherBlockAloneGivesOneResult()
+        Dim p As New GoogleSearchPage
+        Assert.True(p.ParseFromHTML("<html><title>paris weather - Google Search</title><div>About 1,230 results</div>" &
+            "<ol><li class=g><b>Weather</b> for Paris<table><tr><td>12C</td></tr></table></li></ol><input type=hidden name=q></html>", 0))
+        Assert.Equal("1 Local Weather Report|N/A", Results(p))
+    End Sub
+
+    <Fact>
     Public Sub MSNReadsTermTotalStartAdsAndResults()
         Dim ad As String = "<li><h3><a href=""http://{0}.example/"" onmousedown=""return si_T(this)"">Ad {0}</a></h3><p>Line one {0}</p><cite>{0}.example</cite></li>"
         Dim res As String = "<li><h3><a href=""http://{0}.example/"">Result {0}</a></h3><p>Text {0}</p><ul><li>1/2/2009</li></ul></li>"
@@ -91,5 +99,6 @@ Public Class SEOParseTests
         Assert.Equal("", CStr(StringFromTo("x<b>hi</b>", "<b>", "</i>")))
         Assert.Equal("<B>hi", CStr(StringFromTo("x<B>hi</b>", "<b>", "</b>", True)))
         Assert.Equal("hi", CStr(StringFromTo("x<b>hi</b>", "<b>", "</b>", False)))
+        Assert.Equal("", CStr(StringFromTo("x<b></b>y</b>", "<b>", "</b>", False)))
     End Sub
 End Class

@@ -17,9 +17,9 @@ Public Module Evsarex
         If SPos = 0 Then
             Return ""
         Else
-            ' The search for ToText starts one character past the end of FromText. For example,
-            ' "x<b>hi</b>" with "<b>" and "</b>" gives "hi".
-            EPos = InStr(SPos + Len(FromText) + 1, NewText, ToText)
+            ' The search for ToText starts right after FromText. For example, "x<b>hi</b>" with
+            ' "<b>" and "</b>" gives "hi".
+            EPos = InStr(SPos + Len(FromText), NewText, ToText)
             If EPos = 0 Then
                 Return ""
             Else

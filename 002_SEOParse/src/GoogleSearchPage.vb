@@ -280,6 +280,7 @@ Public Class GoogleSearchPage
                             ' next section. The weather block takes position 1 and is not parsed
                             ' as a regular result.
                             itemp += 1
+                            If itemp > UBound(sSections) Then Exit For
                             httpResult = New SearchEngineResult
                         End If
                     End If

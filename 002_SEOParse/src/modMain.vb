@@ -10,11 +10,11 @@ Module modMain
     End Function
 
     Public Function ReplaceExtendedChars(ByVal sText As String) As String
-        ' &amp; is replaced first, so "&amp;quot;" ends up as a plain quote.
-        sText = Replace(sText, "&amp;", "&", , , vbTextCompare)
+        ' &amp; is replaced last, so "&amp;quot;" ends up as the text "&quot;".
         sText = Replace(sText, "&#39;", "'", , , vbTextCompare)
         sText = Replace(sText, "&nbsp;", " ", , , vbTextCompare)
         sText = Replace(sText, "&quot;", """", , , vbTextCompare)
+        sText = Replace(sText, "&amp;", "&", , , vbTextCompare)
         ReplaceExtendedChars = Trim(sText)
     End Function
 
