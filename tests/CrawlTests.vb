@@ -141,7 +141,12 @@ Public Class CrawlTests
         Dim page As New WordTrackerSuggestPage("coffee beans", "demo@example.com", "demo")
         Assert.Equal("coffee beans 24000;green coffee beans 6000;buy coffee beans 3600;coffee beans online 2400;organic coffee beans 1200",
                      String.Join(";", page.SuggestedKeywords.Select(Function(k) k.Keyword & " " & k.SearchCount)))
-        Assert.Throws(Of WordtrackerException)(Function() New WordTrackerSuggestPage("coffee", "demo@example.com", "demo"))
+        ' The stand-in gives a session five pages; each crawl of this seed takes one.
+        Assert.Throws(Of WordtrackerException)(Sub()
+                                                   For i As Integer = 1 To 5
+                                                       page.Crawl()
+                                                   Next
+                                               End Sub)
     End Sub
 
 End Class

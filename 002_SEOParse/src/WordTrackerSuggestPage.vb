@@ -99,7 +99,7 @@ Public Class WordTrackerSuggestPage
         Dim sSearchesArr() As String
 
         ' Segments 0 and 1 are skipped by the loop below.
-        sKeywordArr = Split(sHTML, "<tr class", , CompareMethod.Text)
+        sKeywordArr = Split(sTableData, "<tr class", , CompareMethod.Text)
 
         Dim lSearches As Long
         Dim sKeyword As String
@@ -111,8 +111,8 @@ Public Class WordTrackerSuggestPage
                 lSearches = StringFromTo(sKeywordArr(I), "<td class='s'>", "</td>", False, False)
                 lSearches = lSearches * 30
             Else
-                lSearches = StringFromTo(sKeywordArr(I), "<td class='s'>", "</td>", False, False)
-                lSearches = lSearches * 30
+                ' A row without a numeric count, such as a header row, is not a suggestion.
+                Continue For
             End If
 
 
@@ -154,8 +154,7 @@ Public Class WordTrackerSuggestPage
         Return Me.SuggestedKeywords.Count
     End Function
     ''' <summary>
-    ''' Always ends by overwriting the error text with the prefix plus Err.Description, replacing
-    ''' the message set by the caller.
+    ''' Puts the prefix before the error text, which a pending Err's description replaces first.
     ''' </summary>
     Private Sub ErrorLog()
 
@@ -166,7 +165,7 @@ Public Class WordTrackerSuggestPage
         If Err.Number > 0 Then
             m_ParseErrorDetails = Err.Description
         End If
-        m_ParseErrorDetails = "WordTracker ParseFromHTML Error -> " & Err.Description
+        m_ParseErrorDetails = "WordTracker ParseFromHTML Error -> " & m_ParseErrorDetails
 
     End Sub
     Public Sub New(sKeyword As String, username As String, password As String)
@@ -178,8 +177,9 @@ Public Class WordTrackerSuggestPage
         Crawl()
     End Sub
     ''' <summary>
-    ''' Fetches pages 1 to 10, with spaces in the seed sent as %20. Crawling stops when the running
-    ''' total is below 10 or parsing returns -1. DoEvents lets UI events run between downloads.
+    ''' Fetches pages 1 to 10, with the seed escaped for the URL. Crawling stops when a page adds
+    ''' fewer than 10 suggestions or parsing returns -1. DoEvents lets UI events run between
+    ''' downloads.
     ''' </summary>
     Public Sub Crawl()
         Dim sHTML As String
@@ -191,7 +191,7 @@ Public Class WordTrackerSuggestPage
             Application.DoEvents()
             'GET /searches/internet+marketing?adult=0&page=2 HTTP/1.1
 
-            url = "http://freekeywords.wordtracker.com/searches/" & Replace(Me.OriginalKeyword, " ", "%20") & "?adult=1&page=" & I
+            url = "http://freekeywords.wordtracker.com/searches/" & Uri.EscapeDataString(Me.OriginalKeyword) & "?adult=1&page=" & I
             str = web.DownloadString(url)
 
             Application.DoEvents()
@@ -201,7 +201,8 @@ Public Class WordTrackerSuggestPage
                 Throw New WordtrackerException("You have used up your free Wordtracker searches for the day.")
             End If
             sHTML = str
-            If ParseFromHTML(sHTML) < 10 Then Exit Do
+            Dim iBefore As Integer = Me.SuggestedKeywords.Count
+            If ParseFromHTML(sHTML) - iBefore < 10 Then Exit Do
             I = I + 1
         Loop While (I <= 10)
     End Sub
