@@ -85,9 +85,9 @@ Public Class KeywordDiscoverySuggestPage
         Dim rows() As String = Keywords.Split(New String() {"<tr"}, StringSplitOptions.None)
         For index As Integer = 1 To rows.Length - 1
             sKeyword = Evsarex.StringFromTo(rows(index), "slist1>", "</a>", False)
-            ' Long.Parse throws if the right-aligned cell holds anything but an integer, such as a
-            ' comma-separated figure.
-            iSearches = Long.Parse(Evsarex.StringFromTo(rows(index), "right>", "</td>", False))
+            ' Commas are dropped, so "12,100" reads as 12100; a row without a readable count in its
+            ' right-aligned cell is not a suggestion.
+            If Not Long.TryParse(Replace(Evsarex.StringFromTo(rows(index), "right>", "</td>", False), ",", ""), iSearches) Then Continue For
             Dim suggestion As New KeywordSuggestion
             With suggestion
                 .DataCenter = "www.keyworddiscovery.com"
@@ -135,9 +135,13 @@ Public Class KeywordDiscoverySuggestPage
 
                 Using stream As New MemoryStream(data, 0, data.Length)
                     Dim newImage As Image
-                    newImage = Image.FromStream(stream)
+                    ' A copy, because an image read from a stream needs that stream while shown.
+                    newImage = New Bitmap(Image.FromStream(stream))
                     imgCaptcha.Image = newImage
                     lblLoadingCaptcha.Visible = False
+                    ' A new captcha after a wrong code brings the panel back for another try.
+                    pnlCaptcha.Visible = True
+                    lblLoading.Visible = False
                 End Using
             Else
                 ' No captcha image on this page means the results have arrived. They are parsed

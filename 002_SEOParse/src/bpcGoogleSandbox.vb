@@ -34,11 +34,11 @@ Public Class bpcGoogleSandbox
         End Set
     End Property
 
-    Public Property Password() As Boolean
+    Public Property Password() As String
         Get
             Return m_Password
         End Get
-        Set(ByVal value As Boolean)
+        Set(ByVal value As String)
             m_Password = value
         End Set
     End Property
@@ -50,6 +50,7 @@ Public Class bpcGoogleSandbox
     Private m_Stop As Boolean
     Private m_LastFirstKeyword As String
     Private m_KeywordRetries As Integer
+    Private m_PageRetries As Integer
     Private m_Step As Byte
     Private m_Results As List(Of KeywordSuggestion)
 
@@ -100,11 +101,14 @@ Public Class bpcGoogleSandbox
     End Sub
 
     ''' <summary>
-    ''' Resets results, sign-in state and the stop flag, then starts step 1 by loading the home
-    ''' page.
+    ''' Resets results, page count and retries, last first keyword, sign-in state and the stop flag,
+    ''' then starts step 1 by loading the home page.
     ''' </summary>
     Public Sub StartLookup()
         m_Results = New List(Of KeywordSuggestion)
+        m_Page = 0
+        m_PageRetries = 0
+        m_LastFirstKeyword = Nothing
         bLoggedIn = False
         m_Stop = False
         m_Step = 1 'We are starting the Sandbox Process
@@ -167,14 +171,21 @@ Public Class bpcGoogleSandbox
             theKeyword = StripHTMLTags(theKeyword)
 
             ' A first keyword equal to the last scan's first keyword means the next page has not
-            ' loaded yet, so the scan is retried later without counting a page.
+            ' loaded yet, so the scan is retried later without counting a page; the run fails after
+            ' 15 retries, as for the keyword box.
             If i = 1 Then
                 If theKeyword = m_LastFirstKeyword Then
+                    m_PageRetries += 1
+                    If m_PageRetries > 15 Then
+                        RaiseEvent OnLookupError("Next Page Error - the next page did not load.")
+                        Exit Sub
+                    End If
                     'We have not gone to the next page yet, lets re-enable the timer.
                     tmrPage.Enabled = True
                     Exit Sub
                 Else
                     'We have gone to the next page, set the keyword as now processed.
+                    m_PageRetries = 0
                     m_LastFirstKeyword = theKeyword
                 End If
 
@@ -236,6 +247,7 @@ Public Class bpcGoogleSandbox
     ''' </summary>
     Private Sub tmrRetryKeyword_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrRetryKeyword.Tick
         tmrRetryKeyword.Enabled = False
+        If m_Stop Then Exit Sub
         If Not FillTextArea(wbSandbox.Document, "gwt-debug-searchInput-keywordTextbox", m_Keyword) Then
             m_KeywordRetries += 1
             If m_KeywordRetries > 15 Then
