@@ -148,10 +148,9 @@ Public Class CrawlTests
         Dim finished As Boolean = False
         AddHandler crawler.Finished, Sub(sender, isStop) finished = True
         ' The sandbox's own events, as its browser (no engine here) raises them: a keyword, then the end.
-        Dim raise = Sub(name As String, arg As Object) GetType(GoogleSandboxCrawler).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(crawler, {arg})
-        raise("m_googleSandbox_OnKeywordsFounds", New KeywordSuggestion With {.Keyword = "herbs"})
+        Run(GetType(GoogleSandboxCrawler), crawler, "m_googleSandbox_OnKeywordsFounds", New KeywordSuggestion With {.Keyword = "herbs"})
         Assert.False(Pump(Function() finished, 2))
-        raise("Sandbox_OnLookupSuccessful", New List(Of KeywordSuggestion))
+        Run(GetType(GoogleSandboxCrawler), crawler, "Sandbox_OnLookupSuccessful", New List(Of KeywordSuggestion))
         Assert.True(Pump(Function() finished, 5))
     End Sub
 

@@ -33,6 +33,15 @@ Public Module FormDriver
     End Sub
 
     ''' <summary>
+    ''' Calls a non-public method of the given type on target: a form's own save methods (a file
+    ''' dialog would block), the raisers of the events a user's click sets off, or the handlers
+    ''' of events that only a browser here without an engine would raise.
+    ''' </summary>
+    Public Sub Run(ByVal t As Type, ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        t.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    ''' <summary>
     ''' Closes a dialog with the given result, as its button would.
     ''' </summary>
     Public Function Answer(ByVal result As DialogResult) As Action(Of Form)

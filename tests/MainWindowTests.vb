@@ -66,7 +66,7 @@ Public Class MainWindowTests
             Dim page As Printing.PrintPageEventArgs
             Do
                 page = New Printing.PrintPageEventArgs(g, New Rectangle(50, 50, 750, 960), New Rectangle(0, 0, 850, 1100), Nothing)
-                GetType(frmAds).GetMethod("printDoc_PrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {frm, page})
+                Run(GetType(frmAds), frm, "printDoc_PrintPage", frm, page)
                 pages += 1
             Loop While page.HasMorePages And pages < 5
         End Using

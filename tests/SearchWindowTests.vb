@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports AdWord_Analyzer
 
 ''' <summary>
@@ -25,14 +24,6 @@ Public Class SearchWindowTests
     Private Function Loaded() As frmSearch
         Return Loaded(WriteReport(m_dir, Lines))
     End Function
-
-    ''' <summary>
-    ''' Calls a non-public method of the given type on target: the form's own save methods (a
-    ''' file dialog would block) or the grid's raisers of the events a user's click sets off.
-    ''' </summary>
-    Private Shared Sub Run(ByVal t As Type, ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object)
-        t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
-    End Sub
 
     ''' <summary>
     ''' The keywords of the rows the grid shows, in grid order.
