@@ -3,9 +3,9 @@
 set -e
 root="$(cd "$(dirname "$0")/.." && pwd)"
 cd "$root"
-exe=001_AdWordAnalyzer/src/bin/Debug/net48/AdWordAnalyzer.exe
+exe=AdWordAnalyzer/src/bin/Debug/net48/AdWordAnalyzer.exe
 standin=stubs/WebStandIn/bin/Debug/net48/WebStandIn.exe
-[ -f "$exe" ] || dotnet build 001_AdWordAnalyzer/src/AdWordAnalyzer.vbproj
+[ -f "$exe" ] || dotnet build AdWordAnalyzer/src/AdWordAnalyzer.vbproj
 [ -f "$standin" ] || dotnet build stubs/WebStandIn/WebStandIn.vbproj
 sh stubs/WebStandIn/make-cert.sh
 ready="$(mktemp)"
