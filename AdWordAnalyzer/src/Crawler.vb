@@ -1,6 +1,6 @@
 Imports System.IO
 Imports SEOParse
-Imports System.net
+Imports System.Net
 
 Public MustInherit Class Crawler
 
@@ -168,9 +168,9 @@ Public MustInherit Class Crawler
         Dim page As GoogleSearchPage
         Dim srcode As String
         Dim i As Integer
-        Dim keyword As String
+        Dim googleURL As String
         Dim adcounter As Integer = 0
-        Dim m_googleClient As BPWebClient
+        Dim googleClient As BPWebClient
         Dim timeoutCounter As Integer
         Dim etimeout As Integer
 
@@ -179,10 +179,10 @@ Public MustInherit Class Crawler
             Exit Sub
         End If
 
-        m_googleClient = New BPWebClient()
+        googleClient = New BPWebClient()
         Dim cKws As KeywordSuggestion = CType(oKeyword, KeywordSuggestion)
-        m_googleClient.UserAgent = My.Settings.UserAgent
-        m_googleClient.Timout = My.Settings.SearchTimeout
+        googleClient.UserAgent = My.Settings.UserAgent
+        googleClient.Timout = My.Settings.SearchTimeout
 
         'set adcounter that will handles counting the ads
         adcounter = 0
@@ -197,19 +197,19 @@ Public MustInherit Class Crawler
         Do While (i <= My.Settings.MaxSearchPages)
             'ensure that the keyword is in the correct format
             If i = 1 Then
-                keyword = "http://" + m_baseGoogleURL + "/search?hl=en&safe=off&meta=&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+")
+                googleURL = "http://" + m_baseGoogleURL + "/search?hl=en&safe=off&meta=&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+")
             Else
                 ' Result pages are ten apart. For example, page 3 requests start=20, while page 1
                 ' uses the form with safe=off.
-                keyword = "http://" + m_baseGoogleURL + "/search?hl=en&meta=&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+") + "&start=" + CStr((i - 1) * 10)
+                googleURL = "http://" + m_baseGoogleURL + "/search?hl=en&meta=&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+") + "&start=" + CStr((i - 1) * 10)
             End If
 
             ' For a host containing "www-sj", the request goes to www and ends with
             ' gl=US&safe=off. InStr returns a position, so any match counts as True.
-            If InStr(1, keyword, "www-sj", CompareMethod.Text) Then
-                keyword = Replace(keyword, "www-sj", "www", , , CompareMethod.Text)
-                keyword = Replace(keyword, "&safe=off", "", , , CompareMethod.Text)
-                keyword = keyword + "&gl=US&safe=off"
+            If InStr(1, googleURL, "www-sj", CompareMethod.Text) Then
+                googleURL = Replace(googleURL, "www-sj", "www", , , CompareMethod.Text)
+                googleURL = Replace(googleURL, "&safe=off", "", , , CompareMethod.Text)
+                googleURL = googleURL + "&gl=US&safe=off"
             End If
 
             timeoutCounter = 0
@@ -227,7 +227,7 @@ Public MustInherit Class Crawler
 
                 Try
                     'download source code
-                    srcode = m_googleClient.DownloadString(keyword)
+                    srcode = googleClient.DownloadString(googleURL)
 
                     'assign the suggested keyword
                     page.SuggestedKeyword = cKws
@@ -264,9 +264,9 @@ Public MustInherit Class Crawler
         Dim page As MSNSearchPage
         Dim i As Integer
         Dim srcode As String
-        Dim msnKeyword As String
+        Dim msnURL As String
         Dim adcounter As Integer = 0
-        Dim m_msnClient As BPWebClient
+        Dim msnClient As BPWebClient
         Dim timeoutCounter As Integer
         Dim etimeout As Integer
 
@@ -275,7 +275,7 @@ Public MustInherit Class Crawler
             Exit Sub
         End If
 
-        m_msnClient = New BPWebClient()
+        msnClient = New BPWebClient()
 
         'set initial page count
         adcounter = 0
@@ -285,14 +285,14 @@ Public MustInherit Class Crawler
 
         'use namespace to create bing search page object
         Dim cKws As KeywordSuggestion = CType(oKeyword, KeywordSuggestion)
-        m_msnClient.UserAgent = My.Settings.UserAgent
-        m_msnClient.Timout = My.Settings.SearchTimeout
+        msnClient.UserAgent = My.Settings.UserAgent
+        msnClient.Timout = My.Settings.SearchTimeout
         page = New MSNSearchPage()
 
         'loop through i pages
         Do While (i <= My.Settings.MaxSearchPages)
             'format the bing search
-            msnKeyword = "http://www.bing.com/search?&form=QBLH&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+") + "&first=" + CStr((i - 1) * 10 + 1)
+            msnURL = "http://www.bing.com/search?&form=QBLH&q=" + Replace(Uri.EscapeDataString(cKws.Keyword), "%20", "+") + "&first=" + CStr((i - 1) * 10 + 1)
             timeoutCounter = 0
             etimeout = 0
             While timeoutCounter < 3 And etimeout < 3
@@ -301,7 +301,7 @@ Public MustInherit Class Crawler
                 End If
                 Try
                     'download source code
-                    srcode = m_msnClient.DownloadString(msnKeyword)
+                    srcode = msnClient.DownloadString(msnURL)
 
                     'assign the suggested keyword
                     page.SuggestedKeyword = cKws

@@ -97,8 +97,8 @@ Public Class frmAds
         Dim countPerPage As Integer
         Dim rowPos As Single
         Dim colPos As Single
-        Dim rectL0 As Rectangle
-        Dim title As String
+        Dim rowBand As Rectangle
+        Dim pageLabel As String
         Dim sf As StringFormat = New StringFormat()
         sf.Trimming = StringTrimming.EllipsisCharacter
         e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
@@ -139,8 +139,8 @@ Public Class frmAds
                 If Not count Mod 2 = 0 Then
                     ' The band starts 30 below the header row and is 80 tall, the same as the
                     ' spacing between ads.
-                    rectL0 = New Rectangle(CType(colPos - 5, Integer), CType(rowPos + 30, Integer), e.MarginBounds.Width, 80)
-                    e.Graphics.FillRectangle(Brushes.LightGray, rectL0)
+                    rowBand = New Rectangle(CType(colPos - 5, Integer), CType(rowPos + 30, Integer), e.MarginBounds.Width, 80)
+                    e.Graphics.FillRectangle(Brushes.LightGray, rowBand)
                 End If
                 e.Graphics.DrawString(n.Position, font, Brushes.Black, colPos + 5, rowPos + 35)
                 e.Graphics.DrawImage(My.Resources.imgGoogle, colPos + 65, rowPos + 35)
@@ -155,8 +155,8 @@ Public Class frmAds
                 ' objects change as well.
                 n.Printed = True
                 'Page X of X page numbering
-                title = "Page: " & m_pageCounter.ToString() & "/" & pageCount.ToString()
-                e.Graphics.DrawString(title, font, Brushes.Black, e.MarginBounds.Right - e.Graphics.MeasureString(title, font).Width, e.MarginBounds.Bottom)
+                pageLabel = "Page: " & m_pageCounter.ToString() & "/" & pageCount.ToString()
+                e.Graphics.DrawString(pageLabel, font, Brushes.Black, e.MarginBounds.Right - e.Graphics.MeasureString(pageLabel, font).Width, e.MarginBounds.Bottom)
             Else
                 ' The counter only advances when a page runs out of room, so the next PrintPage
                 ' call shows the next page number.
@@ -201,7 +201,7 @@ Public Class frmAds
             e.CellStyle.WrapMode = DataGridViewTriState.True
         End If
     End Sub
-    Private Sub dgvAds_RowPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvAds.RowPrePaint
+    Private Sub dgvAds_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvAds.RowPrePaint
         dgvAds.Rows(e.RowIndex).Height = 60
     End Sub
     Private Sub dgvAds_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvAds.CellContentClick

@@ -297,16 +297,16 @@ NoSaveKW:
         ' enabled buttons keep their last state.
         If dsResults.Tables("tblResults").Rows.Count > 0 Then
             EnableStuff()
-            Dim iKeywords As Long
+            Dim iResults As Long
             Dim iSearches As Long
             ' Sums cover only rows the grid shows, so an active filter lowers the totals.
             For Each row As DataGridViewRow In dgvResults.Rows
                 iSearches += CLng(row.Cells("clmSearches").Value)
-                iKeywords += CLng(row.Cells("clmResults").Value)
+                iResults += CLng(row.Cells("clmResults").Value)
             Next
             sslblTotalSearches.Text = "Total Searches: " & iSearches.ToString("N0")
             sslblTotalKeywords.Text = "Total Keywords: " & dgvResults.Rows.Count.ToString
-            sslblTotalResults.Text = "Total Results: " & iKeywords.ToString("N0")
+            sslblTotalResults.Text = "Total Results: " & iResults.ToString("N0")
         End If
     End Sub
 

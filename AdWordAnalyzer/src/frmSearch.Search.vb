@@ -234,11 +234,11 @@ Partial Public Class frmSearch
         ' The source is chosen by the drop-down text, so any other text starts nothing.
         Select Case tscboKeywordSource.Text
             Case "Google Sandbox"
-                Dim gName As New GoogleLogin
-                If gName.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Dim glLogin As New GoogleLogin
+                If glLogin.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' Spaces are trimmed from keyword input, while the File source uses the text
                     ' unchanged as a path.
-                    m_crawler = New GoogleSandboxCrawler(tstxtKeyword.Text.Trim(" "c), gName.UserName, gName.Password)
+                    m_crawler = New GoogleSandboxCrawler(tstxtKeyword.Text.Trim(" "c), glLogin.UserName, glLogin.Password)
                     StartCrawler()
                 End If
             Case "Wordtracker"
@@ -329,7 +329,7 @@ Partial Public Class frmSearch
 #End Region
 
 #Region "Select Datagridview Fields"
-    Private Sub mnuiFileds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuiKeyword.Click, mnuiSearches.Click, _
+    Private Sub mnuiFields_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuiKeyword.Click, mnuiSearches.Click, _
         mnuiResults.Click, mnuiRS.Click, mnuiKEI.Click, mnuiGoogleAds.Click, mnuiMSNAds.Click, mnuiCPC.Click, mnuiEstClicks.Click, mnuiTagged.Click
         ' One handler serves every field menu item; the column is chosen by the item's text.
         Dim caller As ToolStripMenuItem = CType(sender, ToolStripMenuItem)

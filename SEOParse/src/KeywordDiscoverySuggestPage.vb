@@ -79,10 +79,10 @@ Public Class KeywordDiscoverySuggestPage
 
         Dim sKeyword As String
         Dim iSearches As Long
-        Dim Keywords As String = Evsarex.StringFromTo(sHTML, "Search Term</td>", "</table>", False)
+        Dim sTableData As String = Evsarex.StringFromTo(sHTML, "Search Term</td>", "</table>", False)
         ' Splitting on "<tr" leaves the header text before the first row in element 0, so the loop
         ' starts at 1.
-        Dim rows() As String = Keywords.Split(New String() {"<tr"}, StringSplitOptions.None)
+        Dim rows() As String = sTableData.Split(New String() {"<tr"}, StringSplitOptions.None)
         For index As Integer = 1 To rows.Length - 1
             sKeyword = Evsarex.StringFromTo(rows(index), "slist1>", "</a>", False)
             ' Commas are dropped, so "12,100" reads as 12100; a row without a readable count in its

@@ -1,6 +1,6 @@
 Option Strict Off
 
-Imports System.text.RegularExpressions
+Imports System.Text.RegularExpressions
 Imports SEOParse.Evsarex
 ''' <summary>
 ''' Parses a saved Bing results page into the search term, total result count, sponsored ads and
