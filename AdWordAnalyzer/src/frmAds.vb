@@ -144,7 +144,6 @@ Public Class frmAds
                 End If
                 e.Graphics.DrawString(n.Position, font, Brushes.Black, colPos + 5, rowPos + 35)
                 e.Graphics.DrawImage(My.Resources.imgGoogle, colPos + 65, rowPos + 35)
-                e.Graphics.MeasureString(n.Title, font, New SizeF(50, 20))
                 e.Graphics.DrawString(n.Title, font, Brushes.Black, New RectangleF(colPos + 125, rowPos + 35, 330, 20), sf)
                 e.Graphics.DrawString(n.TextLine1, font, Brushes.Black, New RectangleF(colPos + 125, rowPos + 55, 330, 20), sf)
                 e.Graphics.DrawString(n.TextLine2, font, Brushes.Black, New RectangleF(colPos + 125, rowPos + 75, 330, 20), sf)
@@ -194,10 +193,9 @@ Public Class frmAds
         End If
     End Sub
     Private Sub dgvAds_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgvAds.CellPainting
-        ' Column 2 is the content column, which holds the title and two text lines joined by new
-        ' lines. Wrapping lets them show on separate lines within the 60-unit row height set
-        ' below.
-        If e.ColumnIndex = 2 Then
+        ' The content column holds the title and two text lines joined by new lines. Wrapping lets
+        ' them show on separate lines within the 60-unit row height set below.
+        If e.ColumnIndex = clmContent.Index Then
             e.CellStyle.WrapMode = DataGridViewTriState.True
         End If
     End Sub

@@ -20,8 +20,6 @@ Partial Public Class frmMain
         OpenFileDialog.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         OpenFileDialog.Filter = "Ad Word Analyzer Files (*.awa)|*.awa"
         If OpenFileDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-            Dim FileName As String = OpenFileDialog.FileName
-
             Dim ChildForm As New frmSearch
             ChildForm.MdiParent = Me
             ' The number is used up even if LoadAWAFile throws, and in that case the child is

@@ -3,26 +3,23 @@ Partial Public Class frmSearch
     Inherits System.Windows.Forms.Form
 
     Private Sub SaveKeywords(ByVal file As String, Optional ByVal isMaster As Boolean = True)
-        Dim sFile As String = file
         If isMaster Then
 
             ' Save all.
             IO.Directory.CreateDirectory(file.Substring(0, file.LastIndexOf("\")))
 
-            If IO.File.Exists(sFile) Then
+            If IO.File.Exists(file) Then
                 ' Takes a snapshot of the existing list for the duplicate check, overwriting any
                 ' .tmp left from an earlier save.
-                IO.File.Copy(sFile, sFile & ".tmp", True)
-                Dim fs As IO.FileStream = IO.File.OpenRead(sFile & ".tmp")
-                fs.Close()
+                IO.File.Copy(file, file & ".tmp", True)
             Else
                 ' With no existing list, an empty .tmp is created so the reader opened for each
                 ' row has a file to scan.
-                Dim fs As IO.FileStream = IO.File.Create(sFile & ".tmp")
+                Dim fs As IO.FileStream = IO.File.Create(file & ".tmp")
                 fs.Close()
             End If
             ' Append mode keeps earlier entries; the writer creates the file if it is missing.
-            Dim sw As New IO.StreamWriter(sFile, True)
+            Dim sw As New IO.StreamWriter(file, True)
 
             Dim bSaveAll As Boolean = True
 
@@ -42,7 +39,7 @@ Partial Public Class frmSearch
                 If bSave = True Then
                     ' The reader is reopened for every saved row so each keyword is checked from
                     ' the top of the snapshot.
-                    Dim sr As New IO.StreamReader(sFile & ".tmp")
+                    Dim sr As New IO.StreamReader(file & ".tmp")
                     Do Until sr.EndOfStream
                         Dim line As String = sr.ReadLine
 
@@ -69,13 +66,13 @@ NoSaveKW:
             sw.Close()
             ' A failed delete is only logged; the next master save overwrites the leftover .tmp.
             Try
-                IO.File.Delete(sFile & ".tmp")
+                IO.File.Delete(file & ".tmp")
             Catch ex As IO.IOException
-                Debug.WriteLine("Unable to delete " & sFile & ".tmp")
+                Debug.WriteLine("Unable to delete " & file & ".tmp")
             End Try
         Else
             ' Save all.
-            Dim sw As New IO.StreamWriter(sFile, False)
+            Dim sw As New IO.StreamWriter(file, False)
 
             ' Save As overwrites the target and writes every shown row, ignoring tags and the
             ' quote or bracket settings.
@@ -438,10 +435,8 @@ NoSaveKW:
     End Sub
 
     Private Sub tsbtnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnPrint.Click
-        Dim MyDGV As DataGridView = dgvResults
-        ' MyDGV and dgvResults are the same grid, so the tag column is hidden for printing and
-        ' shown again afterwards.
-        MyDGV.Columns("clmCheck").Visible = False
+        ' The tag column is hidden for printing and shown again afterwards.
+        dgvResults.Columns("clmCheck").Visible = False
 
         Dim myPrinter As New DGVPrinterHelper.DGVPrinter()
         myPrinter.Title = "Ad Word Analyzer results for:"
@@ -452,7 +447,7 @@ NoSaveKW:
         myPrinter.PrintColumnHeaders = True
         myPrinter.PrintDataGridView(dgvResults)
 
-        MyDGV.Columns("clmCheck").Visible = True
+        dgvResults.Columns("clmCheck").Visible = True
     End Sub
 
     Private Sub OpenAsGoogleSearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxOpenInGoogle.Click, OpenAsGoogleSearchToolStripMenuItem.Click

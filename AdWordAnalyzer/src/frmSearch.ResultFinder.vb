@@ -7,8 +7,7 @@ Partial Public Class frmSearch
     Inherits System.Windows.Forms.Form
 
     Private Sub tstxtKeyword_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tstxtKeyword.KeyPress
-        ' Enter arrives as carriage return Chr(13).
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             StartSearch()
         End If
     End Sub

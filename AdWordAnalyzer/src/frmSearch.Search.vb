@@ -156,7 +156,6 @@ Partial Public Class frmSearch
 
 #Region "Form Load"
     Private Sub frmSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim col As New DataGridViewColumn
         QuotesToolStripMenuItem.Checked = My.Settings.KWSavingQuotes
         NoQuotesToolStripMenuItem.Checked = My.Settings.KWSavingNoQuotes
         SquareBracketsToolStripMenuItem.Checked = My.Settings.KWSavingBrackets
@@ -171,9 +170,7 @@ Partial Public Class frmSearch
         ' Header clicks arrive with a row or column index of -1, and indexing the grid with that
         ' would throw.
         If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Return 'a row/cell was clicked but the header was clicked
-        ' The keyword is read from the second cell by position, so it relies on the keyword column
-        ' staying at index 1.
-        Dim kw As String = CStr(dgvResults.Rows(e.RowIndex).Cells(1).Value)
+        Dim kw As String = CStr(dgvResults.Rows(e.RowIndex).Cells("clmKeyword").Value)
         If dgvResults.Columns(e.ColumnIndex).HeaderText = "Google Ads" Then 'user clicked Google result
             ' A loaded file has no crawler results to show ads from, so the keyword is opened as a
             ' search in the browser instead.

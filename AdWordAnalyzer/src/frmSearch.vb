@@ -44,11 +44,7 @@ Partial Public Class frmSearch
 
     Private m_windowIsClosing As Boolean = False
 
-    ''' <summary>
-    ''' This starts as a boxed Boolean False even though the field is typed Object. The compiler
-    ''' therefore does not limit what can be stored here.
-    ''' </summary>
-    Private m_saved As Object = False
+    Private m_saved As Boolean = False
 
     Private m_isError As Boolean = False
 
