@@ -92,7 +92,7 @@ Public Class GoogleSearchPage
                             adSponsored = New PageAd
                             '=== Find the Destination URL ===
                             sPiece = Trim(StringFromTo(sSections(itemp), "adurl=", " ", False, False))
-                            If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), ";q=", Chr(34), False, False))
+                            If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), ";q=", ControlChars.Quote, False, False))
                             If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), "&q=", " ", False, False))
                             If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), "adurl=", " ", False, False))
                             If sPiece = "" Then
@@ -104,8 +104,8 @@ Public Class GoogleSearchPage
                             End If
 
                             '=== Find the Ad Title ===
-                            sPiece = Trim(StringFromTo(sSections(itemp), Chr(34) & ">", "</a>", False, False))
-                            If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), Chr(34) & " >", "</a>", False, False))
+                            sPiece = Trim(StringFromTo(sSections(itemp), ControlChars.Quote & ">", "</a>", False, False))
+                            If sPiece = "" Then sPiece = Trim(StringFromTo(sSections(itemp), ControlChars.Quote & " >", "</a>", False, False))
                             sPiece = StripHTMLTags(sPiece)
                             If sPiece = "" Then
                                 ParseErrorDetails = "Unable to parse page Ad Title!"
@@ -160,7 +160,7 @@ Public Class GoogleSearchPage
 
                         '=== Find the Destination URL ===
                         sPiece = StringFromTo(sSections(itemp), "adurl=", " ", False, False)
-                        If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "q=", Chr(34), False, False)
+                        If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "q=", ControlChars.Quote, False, False)
                         If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "q=", "&", False, False)
                         If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "q=", " ", False, False)
                         If sPiece = "" Then
@@ -237,8 +237,8 @@ Public Class GoogleSearchPage
                             adGoogle.LocalInfo = sPiece
                         End If
                         ' Ads that Contains already reports present are not added again.
-                        If Not (AdWords.Contains(CType(adGoogle, AdWord))) Then
-                            AdWords.Add(CType(adGoogle, AdWord))
+                        If Not (AdWords.Contains(adGoogle)) Then
+                            AdWords.Add(adGoogle)
                         End If
                     End If
                 Next
@@ -246,8 +246,8 @@ Public Class GoogleSearchPage
 
             '=== Find the google regular search results section! ===
             sPiece = StringFromTo(sHTML, "<li class=g>", "<input type=hidden", True, False)
-            If sPiece = "" Then sPiece = StringFromTo(sHTML, "<li class=" & Chr(34) & "g", "<input type=hidden", True, False)
-            If sPiece = "" Then sPiece = StringFromTo(sHTML, "<li class=" & Chr(34) & "g", "</body", True, False)
+            If sPiece = "" Then sPiece = StringFromTo(sHTML, "<li class=" & ControlChars.Quote & "g", "<input type=hidden", True, False)
+            If sPiece = "" Then sPiece = StringFromTo(sHTML, "<li class=" & ControlChars.Quote & "g", "</body", True, False)
             If sPiece = "" Then
                 ParseErrorDetails = "Unable to find regular google search results block..."
                 Call ErrorLog(sHTML, "google")
@@ -255,7 +255,7 @@ Public Class GoogleSearchPage
             Else
                 ' The quoted class form is tried first. The unquoted form is tried only when no
                 ' split occurred. Both compares are case-sensitive.
-                sSections = Split(sPiece, "<li class=" & Chr(34) & "g", , vbBinaryCompare)
+                sSections = Split(sPiece, "<li class=" & ControlChars.Quote & "g", , vbBinaryCompare)
                 If UBound(sSections) < 1 Then
                     sSections = Split(sPiece, "<li class=g", , vbBinaryCompare)
                 End If
@@ -316,13 +316,13 @@ Public Class GoogleSearchPage
                                     Results.Add(httpResult)
                                 Else
                                     '=== Find the Results URL ===
-                                    sPiece = StringFromTo(sSections(itemp), "href=" & Chr(34), Chr(34), False, False)
-                                    sPiece = Replace(sPiece, Chr(34), "")
+                                    sPiece = StringFromTo(sSections(itemp), "href=" & ControlChars.Quote, ControlChars.Quote, False, False)
+                                    sPiece = Replace(sPiece, ControlChars.Quote, "")
                                     ' A relative href is replaced by the q= value up to "&e=".
                                     If Left(sPiece, 1) = "/" Then
                                         sPiece = StringFromTo(sSections(itemp), "q=", "&e=", False, False)
                                     End If
-                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "q=", Chr(34), False, False)
+                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "q=", ControlChars.Quote, False, False)
                                     If sPiece = "" Then
                                         sPiece = StringFromTo(sSections(itemp), "<cite>", "</cite>", False, False)
                                         sPiece = StripHTMLTags(sPiece)
@@ -342,9 +342,9 @@ Public Class GoogleSearchPage
                                     ' Order matters: ")\">" is tried before the looser
                                     ' quote-and-bracket patterns, which could match an earlier
                                     ' attribute.
-                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), ")" & Chr(34) & ">", "</a>", False, False)
-                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), Chr(34) & " >", "</a>", False, False)
-                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), Chr(34) & ">", "</a>", False, False)
+                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), ")" & ControlChars.Quote & ">", "</a>", False, False)
+                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), ControlChars.Quote & " >", "</a>", False, False)
+                                    If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), ControlChars.Quote & ">", "</a>", False, False)
                                     sPiece = StripHTMLTags(sPiece)
                                     If sPiece = "" Then
                                         sPiece = StringFromTo(sSections(itemp), "class=l>", "</a>", False, False)
@@ -367,10 +367,10 @@ Public Class GoogleSearchPage
                                         End If
 
                                         '=== Find the Result Text Description ===
-                                        sPiece = StringFromTo(sSections(itemp), "<div class=" & Chr(34) & "s" & Chr(34) & ">", "<br><cite>", False, False)
+                                        sPiece = StringFromTo(sSections(itemp), "<div class=" & ControlChars.Quote & "s" & ControlChars.Quote & ">", "<br><cite>", False, False)
                                         If sPiece = "" Then sPiece = StringFromTo(sSections(itemp), "<td class=j><font size=-1>", "<br><span class=a>", False, False)
                                         If sPiece = "" Then
-                                            sPiece = StringFromTo(sSections(itemp), "<div class=" & Chr(34) & "s", "<br><cite>", True, False)
+                                            sPiece = StringFromTo(sSections(itemp), "<div class=" & ControlChars.Quote & "s", "<br><cite>", True, False)
                                             ' Drops the rest of the opening div tag up to its
                                             ' first ">". With no ">", InStr gives 0 and the whole
                                             ' piece is kept.

@@ -53,7 +53,7 @@ Public Class MSNSearchPage
             ' The "Page 1 of" marker means the page starts at result 1. Otherwise the number
             ' before the dash is used, so "11-20 of ..." gives 11.
             If InStr(1, sHTML, "<h5>Page 1 of") >= 1 Then
-                data = CStr(1)
+                data = "1"
             Else
                 data = StringFromTo(sHTML, "count"">", "-", False, False)
                 data = Replace(data, ",", "")

@@ -79,8 +79,6 @@ Public Class WordTrackerSuggestPage
     ''' page lacks "searches". sHost is stored as each suggestion's DataCenter.
     ''' </summary>
     Private Function ParseFromHTML(ByVal sHTML As String, Optional ByVal sHost As String = "www.overture.com") As Integer
-        Dim bContinue As Boolean
-
         Dim I As Long = InStr(1, sHTML, "searches", CompareMethod.Text)
         If I < 1 Then
             m_ParseErrorDetails = "Page data does not appear to be contain wordtracker suggestion data! - total searches</td> not found in HTML"
@@ -96,7 +94,6 @@ Public Class WordTrackerSuggestPage
         sTableData = StringFromTo(sHTML, "<table class='results'>", "</table>", False, False)
 
         Dim sKeywordArr() As String
-        Dim sSearchesArr() As String
 
         ' Segments 0 and 1 are skipped by the loop below.
         sKeywordArr = Split(sTableData, "<tr class", , CompareMethod.Text)
@@ -129,7 +126,7 @@ Public Class WordTrackerSuggestPage
 
             skm = New KeywordSuggestion
             skm.Keyword = sKeyword
-            skm.SearchCount = CLng(lSearches)
+            skm.SearchCount = lSearches
             skm.DataCenter = sHost
             skm.DataDate = Now
 
@@ -140,7 +137,6 @@ Public Class WordTrackerSuggestPage
             ' A case-insensitive, trimmed match with the seed keyword records that keyword's
             ' search count.
             If LCase(Trim(sKeyword)) = LCase(Trim(m_OriginalKeyword)) Then
-                bContinue = False
                 m_OriginalKeywordFound = True
                 m_OriginalKeywordSearches = lSearches
             End If
@@ -159,9 +155,6 @@ Public Class WordTrackerSuggestPage
     Private Sub ErrorLog()
 
         Debug.Print("WordTrackerSuggestionResultPage Parse Error: " & m_ParseErrorDetails)
-        Dim FileNum As Integer
-        FileNum = FreeFile()
-
         If Err.Number > 0 Then
             m_ParseErrorDetails = Err.Description
         End If
@@ -184,7 +177,6 @@ Public Class WordTrackerSuggestPage
     Public Sub Crawl()
         Dim sHTML As String
         Dim url As String
-        Dim str As String = ""
 
         Dim I = 1
         Do
@@ -192,15 +184,14 @@ Public Class WordTrackerSuggestPage
             'GET /searches/internet+marketing?adult=0&page=2 HTTP/1.1
 
             url = "http://freekeywords.wordtracker.com/searches/" & Uri.EscapeDataString(Me.OriginalKeyword) & "?adult=1&page=" & I
-            str = web.DownloadString(url)
+            sHTML = web.DownloadString(url)
 
             Application.DoEvents()
 
             'if the download string contains the following then we know we arent logged in anymore.
-            If str.Contains("You've used up all of your free searches") Then
+            If sHTML.Contains("You've used up all of your free searches") Then
                 Throw New WordtrackerException("You have used up your free Wordtracker searches for the day.")
             End If
-            sHTML = str
             Dim iBefore As Integer = Me.SuggestedKeywords.Count
             If ParseFromHTML(sHTML) - iBefore < 10 Then Exit Do
             I = I + 1
